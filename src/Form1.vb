@@ -631,7 +631,7 @@ Public Class Form1
                 result = MsgBox(translator("cestaWTF1", language) & vbNewLine & translator("cestaWTF2", language), MsgBoxStyle.YesNo, translator("noPath", language))
 
                 If result = MsgBoxResult.Yes Then
-                    Dialog2.ShowDialog()
+                    If Dialog2.ShowDialog() = DialogResult.OK Then path = Dialog2.TextBox1.Text
                 ElseIf result = MsgBoxResult.No Then
                     ' The ComboBox handler ignores index -1, so Button1 is hidden here by hand.
                     ComboBox1.SelectedIndex = -1
