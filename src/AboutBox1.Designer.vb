@@ -54,7 +54,7 @@ Partial Class AboutBox1
         Me.ClientSize = New System.Drawing.Size(283, 79)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.OK_Button)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "AboutBox1"

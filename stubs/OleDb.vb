@@ -13,10 +13,7 @@ Namespace Global.System.Data.OleDb
 
         ' Only Data Source is taken over; backslashes become the OS separator. A missing database
         ' file makes Open throw, as with Jet.
-        Public Property ConnectionString As String
-            Get
-                Return Sqlite.ConnectionString
-            End Get
+        Public WriteOnly Property ConnectionString As String
             Set(ByVal value As String)
                 Dim file As String = Regex.Match(value, "Data Source=([^;]*)", RegexOptions.IgnoreCase).Groups(1).Value
                 Sqlite.ConnectionString = "Data Source=" & file.Replace("\"c, IO.Path.DirectorySeparatorChar) & ";FailIfMissing=True"

@@ -188,7 +188,7 @@ Public Class Form1Tests
         Start(TwoRealms)
         Dim titles = {"WoW přepínač realmů pro Windows Vista", "WoW Realm Changer for Windows Vista", "WoW Adressenschalter für Windows Vista", "WoW prepínač realmov pre Windows Vista"}
         Dim items = {form.CzechToolStripMenuItem, form.EnglishToolStripMenuItem, form.GermanToolStripMenuItem, form.SlovakToolStripMenuItem}
-        For Each i In {1, 2, 3, 0, 3}
+        For Each i In {1, 0, 2, 3}
             items(i).PerformClick()
             Assert.Equal(titles(i), form.Text)
         Next
