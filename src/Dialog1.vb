@@ -17,8 +17,11 @@ Public Class Dialog1
         com.Parameters.AddWithValue("@nickname", TextBox6.Text)
         com.Parameters.AddWithValue("@password", TextBox7.Text)
         com.Connection = con
-        com.ExecuteNonQuery()
-        con.Close()
+        Try
+            com.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
         Me.Close()
     End Sub
 

@@ -14,8 +14,11 @@ Public Class Dialog2
         com.Connection = con
         ' This only changes the row with ID 1. If that row is missing, zero rows are updated and
         ' nothing is saved, without an error.
-        com.ExecuteNonQuery()
-        con.Close()
+        Try
+            com.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
         Me.Close()
     End Sub
 

@@ -122,8 +122,11 @@ Public Class Form1
             ' one start only. Later changes go through the Preferences menu.
             Dim cmdx As New OleDb.OleDbCommand("UPDATE preferences SET firstRun=false WHERE ID=1")
             cmdx.Connection = con
-            cmdx.ExecuteNonQuery() 'Provedení příkazu
-            con.Close()
+            Try
+                cmdx.ExecuteNonQuery() 'Provedení příkazu
+            Finally
+                con.Close()
+            End Try
         End If
 
         ' Restoring the stored realm raises ComboBox1_SelectedIndexChanged, which shows Button1.
@@ -670,8 +673,11 @@ Public Class Form1
             Dim cmd As New OleDb.OleDbCommand("UPDATE preferences SET active=? WHERE ID=1")
             cmd.Parameters.AddWithValue("@active", CStr(ComboBox1.SelectedItem))
             cmd.Connection = con
-            cmd.ExecuteNonQuery()
-            con.Close()
+            Try
+                cmd.ExecuteNonQuery()
+            Finally
+                con.Close()
+            End Try
 
             Me.Button1.Visible = False
             Me.Button2.Visible = True
@@ -695,8 +701,11 @@ Public Class Form1
             ' the refresh the stored name matches no item, so Button2 is hidden.
             cmd.Parameters.AddWithValue("@realmName", If(CStr(ListBox1.SelectedItem), ""))
             cmd.Connection = con
-            cmd.ExecuteNonQuery() 'Provedení příkazu
-            con.Close() 'Uzavření spojení
+            Try
+                cmd.ExecuteNonQuery() 'Provedení příkazu
+            Finally
+                con.Close() 'Uzavření spojení
+            End Try
 
             MsgBox("Realm byl úspěšně odstraněn", , "Smazání realmu")
             realmListRefresh()
@@ -730,8 +739,11 @@ Public Class Form1
         con.Open()
         Dim cmd As New OleDb.OleDbCommand("UPDATE jazyk SET jazyk='" & language & "' WHERE ID=1")
         cmd.Connection = con
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
         Call textLoad(language)
     End Sub
@@ -743,8 +755,11 @@ Public Class Form1
         con.Open()
         Dim cmd As New OleDb.OleDbCommand("UPDATE jazyk SET jazyk='" & language & "' WHERE ID=1")
         cmd.Connection = con
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
         Call textLoad(language)
     End Sub
@@ -756,8 +771,11 @@ Public Class Form1
         con.Open()
         Dim cmd As New OleDb.OleDbCommand("UPDATE jazyk SET jazyk='" & language & "' WHERE ID=1")
         cmd.Connection = con
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
         Call textLoad(language)
     End Sub
@@ -769,8 +787,11 @@ Public Class Form1
         con.Open()
         Dim cmd As New OleDb.OleDbCommand("UPDATE jazyk SET jazyk='" & language & "' WHERE ID=1")
         cmd.Connection = con
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
         Call textLoad(language)
     End Sub
