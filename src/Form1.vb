@@ -88,8 +88,7 @@ Public Class Form1
         ' well.
         If ListBox1.Items.Count >= 1 Then
             ListBox1.SelectedIndex = 0
-            Dim xx As String = ListBox1.SelectedItem
-            Call fillTextBoxes(xx)
+            Call fillTextBoxes(ListBox1.SelectedItem)
         End If
 
         'Výpis aktivního realmu + Detekce prvního spuštění
@@ -594,8 +593,7 @@ Public Class Form1
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim xx As String = ListBox1.SelectedItem
-        Call fillTextBoxes(xx)
+        Call fillTextBoxes(ListBox1.SelectedItem)
     End Sub
 
     ''' <summary>
