@@ -5,7 +5,7 @@ Public Class Form1
     ''' This default holds until langLoad reads the jazyk table. The valid codes are "cs", "en",
     ''' "ge" and "sk", the branches of translator. Any other code gives empty captions.
     ''' </summary>
-    Dim language As New String("cs")
+    Dim language As String = "cs"
 
     ''' <summary>
     ''' One connection serves the whole form. Fill opens a closed connection and closes it again, so
@@ -218,7 +218,7 @@ Public Class Form1
     Private Function translator(ByVal words As String, ByVal language As String)
         'Přepínání jazyků programu
         'Rozdělení do sekcí 
-        Dim result As New String("")
+        Dim result As String = ""
 
         'MainMenu
         If words = "mainTitle" Then
@@ -610,7 +610,7 @@ Public Class Form1
     ''' there and stores the choice as active.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim result As New MsgBoxResult
+        Dim result As MsgBoxResult
 
         If Not ComboBox1.SelectedIndex = -1 Then
 
